@@ -38,6 +38,8 @@ Partial Public Class ErrorReport
         mMessage = message
         mTitle = title
         mStackTrace = stack
+        mApplicationName = app
+        mMessageImage = msgImage
         txtErrorMsg.Text = mMessage
         txtDetails.Text = mStackTrace
         Me.Text = mTitle
