@@ -100,16 +100,16 @@ Partial Public Class ErrorReport
         strUserDomain = SystemInformation.UserDomainName.ToString
         strComputerName = SystemInformation.ComputerName.ToString
 
-        Dim x As New ReportBug()
+        Dim service As New ReportBug()
         ' Sends the current user's Windows credentials so the web service can authenticate the
         ' caller.
-        x.Credentials = System.Net.CredentialCache.DefaultCredentials
+        service.Credentials = System.Net.CredentialCache.DefaultCredentials
         Dim blnSuccess As Boolean
 
         blnSuccess = False
         Try
             ' ErrorStack returns the raw stack trace, without the prefix shown in txtDetails.
-            blnSuccess = x.Report(strUserDomain, strLoginName, strComputerName, ApplicationName, ErrorMessage, ErrorStack)
+            blnSuccess = service.Report(strUserDomain, strLoginName, strComputerName, ApplicationName, ErrorMessage, ErrorStack)
         Catch
             ' Shown for any exception from the call. A False return shows neither this message nor
             ' the success message.

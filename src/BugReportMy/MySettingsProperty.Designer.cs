@@ -9,8 +9,7 @@ namespace BugReport.My {
         [global::System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")]
         internal static global::BugReport.My.MySettings Settings {
             get {
-                global::BugReport.My.MySettings settings = global::BugReport.My.MySettings.Default;
-                return settings;
+                return global::BugReport.My.MySettings.Default;
             }
         }
     }
